@@ -260,6 +260,36 @@ Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' A grid font: whole CharFontWidth x CharFontHeight cells, read left to right, then top to bottom.
+    ''' </summary>
+    Public Sub LoadFontB(ByVal filename As String)
+        If System.IO.File.Exists(filename) = False Then MessageBox.Show("Cannot open file: " & vbCrLf & filename) : Exit Sub
+        FontBmp = New Bitmap(filename)
+        Dim Columns As Integer = FontBmp.Width \ CharFontWidth
+        FontSize = Columns * (FontBmp.Height \ CharFontHeight) : ReDim FontRects(FontSize - 1)
+        For i As Integer = 0 To FontSize - 1
+            FontRects(i) = New Rectangle((i Mod Columns) * CharFontWidth, (i \ Columns) * CharFontHeight, CharFontWidth, CharFontHeight)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A BFW font: one strip of glyphs under a marker row. Row 0 holds marks in the colour of pixel
+    ''' (0, 0); each glyph is the columns between two neighbouring marks, over the whole height.
+    ''' </summary>
+    Public Sub LoadFont(ByVal filename As String)
+        If System.IO.File.Exists(filename) = False Then MessageBox.Show("Cannot open file: " & vbCrLf & filename) : Exit Sub
+        FontBmp = New Bitmap(filename)
+        Dim Mark As Integer = FontBmp.GetPixel(0, 0).ToArgb, LastMark As Integer = 0 : FontSize = 0
+        For x As Integer = 1 To FontBmp.Width - 1
+            If FontBmp.GetPixel(x, 0).ToArgb = Mark Then
+                ReDim Preserve FontRects(FontSize)
+                FontRects(FontSize) = New Rectangle(LastMark + 1, 0, x - LastMark - 1, FontBmp.Height)
+                FontSize += 1 : LastMark = x
+            End If
+        Next
+    End Sub
+
     Sub LoadTable(ByVal filename As String)
         ' Each line has the form HEX=text. Lines without "=" are skipped.
         Dim SplitLine() As String, Delim As Integer, LineTxt As String, InStream As New System.IO.StreamReader(filename, Encoding)
