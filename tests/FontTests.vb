@@ -4,8 +4,7 @@ Public Class FontTests
     <Fact>
     Public Sub OpenGridFontAsksItsLayoutOnceAndWritesCfg()
         ' Three 4x4 cells: blue, red, green. With ASCII Start 64, "A" is glyph 1 and "B" glyph 2.
-        Dim font As String = MakeImage("grid.png", 12, 4, Tuple.Create(New Rectangle(0, 0, 4, 4), Color.Blue),
-                                       Tuple.Create(New Rectangle(4, 0, 4, 4), Color.Red), Tuple.Create(New Rectangle(8, 0, 4, 4), Color.Lime))
+        Dim font As String = MakeGrid()
         Dim askedAgain As Boolean = False
         Run(Sub()
                 Forms.Form1.Show()

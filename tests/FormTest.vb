@@ -86,13 +86,18 @@ Public MustInherit Class FormTest
         Return path
     End Function
 
+    ''' <summary>A grid font of three 4x4 cells: blue, red and green.</summary>
+    Protected Function MakeGrid() As String
+        Return MakeImage("grid.png", 12, 4, Tuple.Create(New Rectangle(0, 0, 4, 4), Color.Blue),
+                               Tuple.Create(New Rectangle(4, 0, 4, 4), Color.Red), Tuple.Create(New Rectangle(8, 0, 4, 4), Color.Lime))
+    End Function
+
     ''' <summary>
-    ''' Starts the program on the last font, as TheCheat.cfg names it: a grid of three 4x4 cells, blue,
-    ''' red and green, whose .cfg keeps the defaults but for ASCII Start 64, so "A" is glyph 1, "B" glyph 2.
+    ''' Starts the program on the last font, as TheCheat.cfg names it: the grid of MakeGrid, whose .cfg
+    ''' keeps the defaults but for ASCII Start 64, so "A" is glyph 1, "B" glyph 2.
     ''' </summary>
     Protected Function StartOnGrid() As String
-        Dim font As String = MakeImage("grid.png", 12, 4, Tuple.Create(New Rectangle(0, 0, 4, 4), Color.Blue),
-                                       Tuple.Create(New Rectangle(4, 0, 4, 4), Color.Red), Tuple.Create(New Rectangle(8, 0, 4, 4), Color.Lime))
+        Dim font As String = MakeGrid()
         IO.File.WriteAllText(font & ".cfg", "3,1,1,64,16,8,128,24,1,-65281,-1,False,False,True,False,False,False,4,4,sfframe.gif,False,ascii.tbl,65001")
         IO.File.WriteAllText("TheCheat.cfg", font & ",0,0")
         Forms.Form1.Show()
