@@ -367,7 +367,7 @@ Public Class Form1
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        TextData(Block) = TextBox1.Text : PictureBox1.Refresh()
+        TextData(Block) = TextBox1.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf) : PictureBox1.Refresh()
         If TextBox1.Text = "come on fhqwhgads" Then Dialog3.ShowDialog() : TextBox1.Text = "Powered by TheCheat" : PictureBox1.Refresh()
     End Sub
 
