@@ -60,9 +60,21 @@ Public MustInherit Class FormTest
         Return Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text = text).PerformClick()
     End Function
 
-    ''' <summary>Types a path into the file dialog and opens it.</summary>
+    ''' <summary>
+    ''' Types a path into the file dialog and opens it. Mono's file dialog makes thumbnails of the
+    ''' folder's images on a thread that waits for the dialog while it holds a lock that Open takes
+    ''' too, so that thread is stopped first, with the dialog's messages pumped until the lock is free.
+    ''' </summary>
     Protected Shared Function PickFile(ByVal path As String) As Action(Of Form)
         Return Sub(f)
+                   Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                   Dim view As ListView = f.Controls.OfType(Of ListView).First(), creator As Object = view.GetType().GetField("thumbCreator", Hidden).GetValue(view)
+                   If creator IsNot Nothing Then
+                       Dim lock As Object = creator.GetType().GetField("lockobject", Hidden).GetValue(creator)
+                       Do Until Threading.Monitor.TryEnter(lock) : Application.DoEvents() : Loop
+                       view.GetType().GetMethod("StopThumbnailCreation", Hidden).Invoke(view, Nothing)
+                       Threading.Monitor.Exit(lock)
+                   End If
                    f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
                    Click("Open")(f)
                End Sub
