@@ -23,6 +23,8 @@ Public Class Dialog2
         ShowClipRect.Checked = Form1.ShowClipRect
         ShowBackground.Checked = Form1.ShowBackground
         OverrideBackColor.Checked = Form1.OverrideBackColor
+        ForceTransparency.Checked = Form1.ForceTransparency
+        IsFixedWidth.Checked = Form1.IsFixedWidth
         FontWidth.Value = Form1.CharFontWidth
         FontHeight.Value = Form1.CharFontHeight
         ' Size controls are greyed out when Form1.IsBFWFont is set; the size and fixed-width

@@ -184,6 +184,7 @@ Public Class Form1
                 End Select
             Next
         End With
+        NewFontBmp.Dispose() : InBrush.Dispose() : InPen.Dispose()
     End Sub 'PaintEventArgs
 
     Public Sub SaveAppSettings() 'Saves app settings and creates a config file.
@@ -253,7 +254,9 @@ Public Class Form1
 
     Public Sub LoadBackgroundImage(ByVal filename As String)
         If System.IO.File.Exists(filename) = True Then
-            BackGround = New Bitmap(filename) : UsesBackground = True : BackImage = filename 'Attempts to load file.
+            ' The new image is read before the old one is released, so a bad file keeps the old one.
+            Dim NewBackGround As New Bitmap(filename) : If UsesBackground = True Then BackGround.Dispose()
+            BackGround = NewBackGround : UsesBackground = True : BackImage = filename 'Attempts to load file.
             PictureBox1.Refresh() 'Redraws background.
         Else
             MessageBox.Show("Cannot open file: " & vbCrLf & OpenFileDialog2.FileName)
@@ -291,30 +294,35 @@ Public Class Form1
     End Sub
 
     Sub LoadTable(ByVal filename As String)
-        ' Each line has the form HEX=text. Lines without "=" are skipped.
+        ' Each line has the form HEX=text. Lines without "=" are skipped. A font's config may
+        ' name a table that is gone; it is left unread here and Form1_Load reports it.
+        If System.IO.File.Exists(filename) = False Then Exit Sub
         Dim SplitLine() As String, Delim As Integer, LineTxt As String, InStream As New System.IO.StreamReader(filename, Encoding)
         ' Only the first TableSize entries count. Old entries past that point are ignored by
         ' IndexFromChar.
         TableSize = 0
-        Do Until InStream.Peek() = -1
-            LineTxt = InStream.ReadLine()
-            Delim = LineTxt.IndexOf("=")
-            If Delim <> -1 Then
-                ReDim Preserve Table(TableSize)
-                ' The line is split on the first "=" only, so the text side may itself contain
-                ' "=".
-                SplitLine = Split(LineTxt, "=", 2)
-                If SplitLine.GetUpperBound(0) = 1 Then
-                    ' The byte count is half the number of hex digits. For example, "8140" is 2
-                    ' bytes with value 33088.
-                    Table(TableSize).Bytes = CType(SplitLine(0).Length / 2, UShort)
-                    Table(TableSize).Value = CType(Convert.ToInt32(SplitLine(0), 16), UInteger)
-                    Table(TableSize).Str = SplitLine(1)
-                    TableSize += 1
+        Try
+            Do Until InStream.Peek() = -1
+                LineTxt = InStream.ReadLine()
+                Delim = LineTxt.IndexOf("=")
+                If Delim <> -1 Then
+                    ReDim Preserve Table(TableSize)
+                    ' The line is split on the first "=" only, so the text side may itself contain
+                    ' "=".
+                    SplitLine = Split(LineTxt, "=", 2)
+                    If SplitLine.GetUpperBound(0) = 1 Then
+                        ' The byte count is half the number of hex digits. For example, "8140" is 2
+                        ' bytes with value 33088.
+                        Table(TableSize).Bytes = CType(SplitLine(0).Length / 2, UShort)
+                        Table(TableSize).Value = CType(Convert.ToInt32(SplitLine(0), 16), UInteger)
+                        Table(TableSize).Str = SplitLine(1)
+                        TableSize += 1
+                    End If
                 End If
-            End If
-        Loop
-        InStream.Close()
+            Loop
+        Finally
+            InStream.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -360,9 +368,9 @@ Public Class Form1
                 TextData(BuffCounter) = TextData(BuffCounter) & ThisLine & vbCrLf
             End If
         Loop
-        ' Setting TextBox1.Text raises TextChanged, which stores the text back into the block and
-        ' repaints.
-        BlockNum.Maximum = BuffCounter + 1 : TextBox1.Text = TextData(Block)
+        ' The spinner goes back to the first block. Setting TextBox1.Text raises TextChanged, which
+        ' stores the text back into the block and repaints.
+        BlockNum.Maximum = BuffCounter + 1 : BlockNum.Value = 1 : TextBox1.Text = TextData(Block)
         InStream.Dispose()
     End Sub
 

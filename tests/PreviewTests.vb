@@ -21,6 +21,15 @@ Public Class PreviewTests
                 Dim shown As Bitmap = Preview()
                 Assert.Equal({Color.Lime.ToArgb, Color.Red.ToArgb}, {shown.GetPixel(5, 5).ToArgb, shown.GetPixel(22, 12).ToArgb})
             End Sub)
+        ' A table that is gone since is reported, and the start goes on with the font.
+        Dim said As New List(Of String)
+        IO.File.Delete(table)
+        Run(Sub()
+                Answer(Message(said, "OK"))
+                Forms.Form1.Show()
+                Assert.Equal(65D, Forms.Dialog2.ASCIIStart.Value)
+            End Sub)
+        Assert.Equal({"Could not find table file: " & table & "."}, said)
     End Sub
 
     <Fact>
