@@ -36,7 +36,7 @@ Public Class Dialog2
         IsFixedWidth.Enabled = Form1.IsBFWFont = False
     End Sub
 
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpaceWidth.ValueChanged
+    Private Sub SpaceWidth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpaceWidth.ValueChanged
         ' Values are only written back to Form1 and redrawn while this window is visible.
         If Me.Visible = True Then
             Form1.SpaceWidth = SpaceWidth.Value
@@ -44,70 +44,70 @@ Public Class Dialog2
         End If
     End Sub
 
-    Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XOffset.ValueChanged
+    Private Sub XOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XOffset.ValueChanged
         If Me.Visible = True Then
             Form1.XOffset = XOffset.Value
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub NumericUpDown3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YOffset.ValueChanged
+    Private Sub YOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YOffset.ValueChanged
         If Me.Visible = True Then
             Form1.YOffset = YOffset.Value
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub NumericUpDown4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClipWidth.ValueChanged
+    Private Sub ClipWidth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClipWidth.ValueChanged
         If Me.Visible = True Then
             Form1.ClipWidth = ClipWidth.Value
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub NumericUpDown5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClipHeight.ValueChanged
+    Private Sub ClipHeight_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClipHeight.ValueChanged
         If Me.Visible = True Then
             Form1.ClipHeight = ClipHeight.Value
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub NumericUpDown6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LineSpacing.ValueChanged
+    Private Sub LineSpacing_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LineSpacing.ValueChanged
         If Me.Visible = True Then
             Form1.LineSpacing = LineSpacing.Value
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub NumericUpDown7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LetterSpacing.ValueChanged
+    Private Sub LetterSpacing_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LetterSpacing.ValueChanged
         If Me.Visible = True Then
             Form1.LetterSpacing = LetterSpacing.Value
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub NumericUpDown8_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ASCIIStart.ValueChanged
+    Private Sub ASCIIStart_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ASCIIStart.ValueChanged
         If Me.Visible = True Then
             Form1.ASCIIStart = ASCIIStart.Value
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableClipping.CheckedChanged
+    Private Sub EnableClipping_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableClipping.CheckedChanged
         If Me.Visible = True Then
             Form1.EnableClipping = EnableClipping.Checked
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowClipRect.CheckedChanged
+    Private Sub ShowClipRect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowClipRect.CheckedChanged
         If Me.Visible = True Then
             Form1.ShowClipRect = ShowClipRect.Checked
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowBackground.CheckedChanged
+    Private Sub ShowBackground_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowBackground.CheckedChanged
         If Me.Visible = True Then
             Form1.ShowBackground = ShowBackground.Checked
             Form1.PictureBox1.Refresh()
@@ -118,7 +118,7 @@ Public Class Dialog2
     ''' Clip rectangle colour and background colour each use their own ColorDialog on Form1, so each
     ''' keeps its own last colour.
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If Me.Visible = True Then
             ' The result of ShowDialog is not checked, so the dialog's Color is read however it
             ' was closed.
@@ -128,7 +128,7 @@ Public Class Dialog2
         End If
     End Sub
 
-    Private Sub Button2_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If Me.Visible = True Then
             Form1.ColorDialog2.ShowDialog()
             Form1.BackgroundColor = Form1.ColorDialog2.Color
@@ -136,14 +136,14 @@ Public Class Dialog2
         End If
     End Sub
 
-    Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OverrideBackColor.CheckedChanged
+    Private Sub OverrideBackColor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OverrideBackColor.CheckedChanged
         If Me.Visible = True Then
             Form1.OverrideBackColor = OverrideBackColor.Checked
             Form1.PictureBox1.Refresh()
         End If
     End Sub
 
-    Private Sub NumericUpDown9_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomFac.ValueChanged
+    Private Sub ZoomFac_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomFac.ValueChanged
         If Me.Visible = True Then
             Form1.ZoomFac = ZoomFac.Value
             Form1.PictureBox1.Refresh()
