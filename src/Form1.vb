@@ -225,9 +225,7 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' FullName turns the default relative file name into an absolute path. The .cfg path
         ' derived from it then no longer depends on the working directory.
-        Dim inFile As New IO.FileInfo(OpenFileDialog1.FileName)
-        Dim sglFilePath As String = inFile.FullName
-        OpenFileDialog1.FileName = sglFilePath
+        OpenFileDialog1.FileName = New IO.FileInfo(OpenFileDialog1.FileName).FullName
         Dialog2X = Dialog2.Top : Dialog2Y = Dialog2.Left 'Set To Dialog2 location
         ' App settings load first so OpenFileDialog1 names the last font used before its config is
         ' looked up.
@@ -247,9 +245,7 @@ Public Class Form1
         ' come from it.
         If IsBFWFont = True Then LoadFont(OpenFileDialog1.FileName) Else LoadFontB(OpenFileDialog1.FileName) 'Loads the font.
         If System.IO.File.Exists(TableFile) = True Then LoadTable(TableFile) Else MessageBox.Show("Could not find table file: " & TableFile & ".")
-        Dim inFile2 As New IO.FileInfo(OpenFileDialog2.FileName)
-        Dim sglFilePath2 As String = inFile2.FullName
-        LoadBackgroundImage(sglFilePath2)
+        LoadBackgroundImage(New IO.FileInfo(OpenFileDialog2.FileName).FullName)
     End Sub
 
     Public Sub LoadBackgroundImage(ByVal filename As String)
