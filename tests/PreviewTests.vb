@@ -44,7 +44,8 @@ Public Class PreviewTests
                              {shown.GetPixel(16, 12).ToArgb, shown.GetPixel(21, 12).ToArgb, shown.GetPixel(16, 13).ToArgb, shown.GetPixel(23, 13).ToArgb, shown.GetPixel(24, 13).ToArgb})
                 ' A lone line feed, as Mono's TextBox gives for Enter, breaks the line the same way.
                 Forms.Form1.TextBox1.Text = "AB" & vbLf & "A B"
-                Assert.Equal({Color.Red.ToArgb, Color.Lime.ToArgb}, {Preview().GetPixel(16, 13).ToArgb, Preview().GetPixel(24, 13).ToArgb})
+                shown = Preview()
+                Assert.Equal({Color.Red.ToArgb, Color.Lime.ToArgb}, {shown.GetPixel(16, 13).ToArgb, shown.GetPixel(24, 13).ToArgb})
                 ' Fixed width steps by the cell size alone.
                 Forms.Form1.IsFixedWidth = True
                 Assert.Equal(Color.Lime.ToArgb, Preview().GetPixel(20, 10).ToArgb)
